@@ -1,0 +1,37 @@
+Public Class Extensions
+
+    Public searchIcon As String
+    Public Sub New()
+
+        searchIcon = ""
+    End Sub
+
+    ''' <summary>
+    ''' Predicate for list searches; set searchIcon first, as it is the only value compared.
+    ''' </summary>
+    Function FindBaseIcon(alt As frmMain.IconAlts) As Boolean
+        If alt.icon = searchIcon Then
+            Return True
+        End If
+        Return False
+    End Function
+
+End Class
+Public Class altComparer
+    Implements IEqualityComparer(Of frmMain.IconAlts)
+
+    ''' <summary>
+    ''' Entries match on icon text alone; alts are never compared.
+    ''' </summary>
+    Public Overloads Function Equals(x As frmMain.IconAlts, y As frmMain.IconAlts) As Boolean Implements IEqualityComparer(Of frmMain.IconAlts).Equals
+        If x.icon Is y.icon Then Return True
+        Return x.icon = y.icon
+    End Function
+
+    Public Overloads Function GetHashCode(obj As frmMain.IconAlts) As Integer Implements IEqualityComparer(Of frmMain.IconAlts).GetHashCode
+        If obj.icon Is Nothing Then Return 0
+        Dim hash1 = If(obj.icon Is Nothing, 0, obj.icon.GetHashCode)
+        Dim hash2 = If(obj.alts Is Nothing, 0, obj.alts(0).GetHashCode)
+        Return hash1 Xor hash2
+    End Function
+End Class
