@@ -31,7 +31,6 @@ Public Class altComparer
     Public Overloads Function GetHashCode(obj As frmMain.IconAlts) As Integer Implements IEqualityComparer(Of frmMain.IconAlts).GetHashCode
         If obj.icon Is Nothing Then Return 0
         Dim hash1 = If(obj.icon Is Nothing, 0, obj.icon.GetHashCode)
-        Dim hash2 = If(obj.alts Is Nothing, 0, obj.alts(0).GetHashCode)
-        Return hash1 Xor hash2
+        Return hash1
     End Function
 End Class
