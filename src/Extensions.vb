@@ -30,7 +30,6 @@ Public Class altComparer
 
     Public Overloads Function GetHashCode(obj As frmMain.IconAlts) As Integer Implements IEqualityComparer(Of frmMain.IconAlts).GetHashCode
         If obj.icon Is Nothing Then Return 0
-        Dim hash1 = If(obj.icon Is Nothing, 0, obj.icon.GetHashCode)
-        Return hash1
+        Return obj.icon.GetHashCode
     End Function
 End Class
